@@ -1,0 +1,3 @@
+Public Class getAddress
+
+End Class

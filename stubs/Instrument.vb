@@ -1,0 +1,144 @@
+' A plain stand-in for the Dynaview instrument, which is a device and is not rebuilt here: a small
+' Modbus TCP server on 127.0.0.1 that holds the registers of RegisterMap, answers functions 3 and
+' 16 on them, and reacts to what the test panel writes. It serves only what was written to it or
+' what its reactions computed.
+Public Class Instrument
+    Private ReadOnly registers(RegisterMap.Size - 1) As UShort
+    Private listener As System.Net.Sockets.TcpListener
+
+    Public Shared ReadOnly LengthUnitNames As String() = {"inches", "feet", "meters", "centimeters", "millimeters", "yards"}
+    Public Shared ReadOnly SpeedUnitNames As String() = {"inches/sec", "inches/min", "feet/min", "centimeters/sec", "meters/sec", "meters/min", "yards/min"}
+
+    ''' <summary>
+    ''' The port it listens on; Start with port 0 takes a free one.
+    ''' </summary>
+    Public Property Port As Integer
+
+    Public Sub Start(ByVal portNumber As Integer)
+        listener = New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, portNumber)
+        listener.Start()
+        Port = CType(listener.LocalEndpoint, System.Net.IPEndPoint).Port
+        Dim accepting As New System.Threading.Thread(AddressOf AcceptClients)
+        accepting.IsBackground = True
+        accepting.Start()
+    End Sub
+
+    Public Sub [Stop]()
+        listener.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Reads registers as function 3 does; a read that takes in the Status register flips the
+    ''' Heartbeat bit first.
+    ''' </summary>
+    Public Function Read(ByVal start As Integer, ByVal count As Integer) As UShort()
+        SyncLock registers
+            If start <= RegisterMap.Status AndAlso RegisterMap.Status < start + count Then
+                registers(RegisterMap.Status) = registers(RegisterMap.Status) Xor CUShort(RegisterMap.HeartbeatBit)
+            End If
+            Dim values(count - 1) As UShort
+            Array.Copy(registers, start, values, 0, count)
+            Return values
+        End SyncLock
+    End Function
+
+    ''' <summary>
+    ''' Writes registers as function 16 does, then reacts to the commands among them.
+    ''' </summary>
+    Public Sub Write(ByVal start As Integer, ByVal values As UShort())
+        SyncLock registers
+            values.CopyTo(registers, start)
+            For register As Integer = start To start + values.Length - 1
+                Select Case register
+                    Case RegisterMap.Echo
+                        SetFlag(RegisterMap.EchoBit, registers(register) <> 0)
+                End Select
+            Next
+        End SyncLock
+    End Sub
+
+    Private Sub SetFlag(ByVal mask As Integer, ByVal isSet As Boolean)
+        registers(RegisterMap.Status) = CUShort(If(isSet, registers(RegisterMap.Status) Or mask, registers(RegisterMap.Status) And Not mask))
+    End Sub
+
+    Private Sub AcceptClients()
+        Try
+            Do
+                Dim client As System.Net.Sockets.TcpClient = listener.AcceptTcpClient()
+                Dim serving As New System.Threading.Thread(Sub() Serve(client))
+                serving.IsBackground = True
+                serving.Start()
+            Loop
+        Catch ex As System.Net.Sockets.SocketException
+            ' The listener was stopped.
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Answers one client's requests until it closes: MBAP header, then the request's PDU.
+    ''' </summary>
+    Private Sub Serve(ByVal client As System.Net.Sockets.TcpClient)
+        Using client
+            Dim stream As System.Net.Sockets.NetworkStream = client.GetStream
+            Try
+                Do
+                    Dim header As Byte() = ReadExactly(stream, 7)
+                    Dim pdu As Byte() = ReadExactly(stream, ((CInt(header(4)) << 8) Or header(5)) - 1)
+                    Dim answer As Byte() = Reply(pdu)
+                    Dim frame(6 + answer.Length) As Byte
+                    Array.Copy(header, frame, 4)
+                    frame(4) = CByte((answer.Length + 1) >> 8)
+                    frame(5) = CByte((answer.Length + 1) And &HFF)
+                    frame(6) = header(6)
+                    answer.CopyTo(frame, 7)
+                    stream.Write(frame, 0, frame.Length)
+                Loop
+            Catch ex As Exception
+                ' The client closed the connection or sent something that is not Modbus TCP.
+            End Try
+        End Using
+    End Sub
+
+    Private Function Reply(ByVal pdu As Byte()) As Byte()
+        Dim functionCode As Byte = pdu(0)
+        If (functionCode <> 3 AndAlso functionCode <> 16) OrElse pdu.Length < 5 Then
+            Return New Byte() {CByte(functionCode Or &H80), 1}
+        End If
+        Dim start As Integer = (CInt(pdu(1)) << 8) Or pdu(2)
+        Dim count As Integer = (CInt(pdu(3)) << 8) Or pdu(4)
+        If count < 1 OrElse count > 125 OrElse start + count > RegisterMap.Size Then
+            Return New Byte() {CByte(functionCode Or &H80), 2}
+        End If
+        If functionCode = 3 Then
+            Dim values As UShort() = Read(start, count)
+            Dim answer(1 + 2 * count) As Byte
+            answer(0) = functionCode
+            answer(1) = CByte(2 * count)
+            For i As Integer = 0 To count - 1
+                answer(2 + 2 * i) = CByte(values(i) >> 8)
+                answer(3 + 2 * i) = CByte(values(i) And &HFF)
+            Next
+            Return answer
+        End If
+        If pdu.Length < 6 + 2 * count Then
+            Return New Byte() {CByte(functionCode Or &H80), 3}
+        End If
+        Dim written(count - 1) As UShort
+        For i As Integer = 0 To count - 1
+            written(i) = CUShort((CInt(pdu(6 + 2 * i)) << 8) Or pdu(7 + 2 * i))
+        Next
+        Write(start, written)
+        Return New Byte() {functionCode, pdu(1), pdu(2), pdu(3), pdu(4)}
+    End Function
+
+    Private Shared Function ReadExactly(ByVal stream As System.IO.Stream, ByVal count As Integer) As Byte()
+        Dim buffer(count - 1) As Byte
+        Dim done As Integer = 0
+        While done < count
+            Dim n As Integer = stream.Read(buffer, done, count - done)
+            If n = 0 Then Throw New System.IO.EndOfStreamException()
+            done += n
+        End While
+        Return buffer
+    End Function
+End Class
