@@ -47,14 +47,29 @@ Public Class Instrument
     ''' </summary>
     Public Sub Write(ByVal start As Integer, ByVal values As UShort())
         SyncLock registers
-            values.CopyTo(registers, start)
+            Store(start, values)
             For register As Integer = start To start + values.Length - 1
                 Select Case register
                     Case RegisterMap.Echo
                         SetFlag(RegisterMap.EchoBit, registers(register) <> 0)
+                    Case RegisterMap.RemoteEna
+                        SetFlag(RegisterMap.ModbusRWBit, registers(register) <> 0)
+                    Case RegisterMap.Command
+                        Select Case registers(register)
+                            Case RegisterMap.NewRollCommand
+                                Store(RegisterMap.RollLength, FromSingle(0))
+                                Store(RegisterMap.ImageCount, FromInteger(0))
+                                Store(RegisterMap.RollStartTime, FromText(Now.ToString("yyyy-MM-dd HH:mm:ss"), RegisterMap.TimeChars))
+                            Case RegisterMap.AckAlarmCommand
+                                SetFlag(RegisterMap.LimitAlarmActiveBit Or RegisterMap.WarningAlarmActiveBit, False)
+                        End Select
                 End Select
             Next
         End SyncLock
+    End Sub
+
+    Private Sub Store(ByVal start As Integer, ByVal values As UShort())
+        values.CopyTo(registers, start)
     End Sub
 
     Private Sub SetFlag(ByVal mask As Integer, ByVal isSet As Boolean)

@@ -62,4 +62,49 @@ Public Class DataTabTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NewRollZeroesRollLengthAndImageCountAndRestartsTheRoll()
+        Using h As New FormHarness()
+            h.ThenTick(Sub()
+                           h.StandIn.Write(RegisterMap.RollLength, FromSingle(250))
+                           h.StandIn.Write(RegisterMap.ImageCount, FromInteger(40))
+                           h.StandIn.Write(RegisterMap.RollStartTime, FromText("earlier", RegisterMap.TimeChars))
+                       End Sub)
+            Assert.Equal("250|40|earlier", h.OnUi(Function() String.Join("|", h.Form.tbRollLength.Text, h.Form.tbImageCount.Text, h.Form.tbRollStartTime.Text)))
+            h.ThenTick(Sub() h.Form.btnNewRoll.PerformClick())
+            Assert.Equal("0|0", h.OnUi(Function() h.Form.tbRollLength.Text & "|" & h.Form.tbImageCount.Text))
+            Assert.True(Date.TryParse(h.OnUi(Function() h.Form.tbRollStartTime.Text), Nothing))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AckAlarmClearsAlarmActiveWhileTheAlarmStaysPresent()
+        Using h As New FormHarness()
+            h.SetRegisters(RegisterMap.Status, {CUShort(RegisterMap.LimitAlarmPresentBit Or RegisterMap.LimitAlarmActiveBit Or RegisterMap.WarningAlarmActiveBit)})
+            Assert.True(h.OnUi(Function() h.Form.cbAlarmActive.Checked))
+            h.ThenTick(Sub() h.Form.btnAckAlarm.PerformClick())
+            Assert.Equal(("Limit", False), h.OnUi(Function() (h.Form.tbAlarm.Text, h.Form.cbAlarmActive.Checked)))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A click on the box (as the mouse makes it) reaches the instrument; the instrument's flag
+    ''' wins at the next poll; the tooltip follows the box.
+    ''' </summary>
+    <Fact>
+    Public Sub ModbusRWBoxSetsTheInstrumentsFlagWhichWinsAndTheTooltipFollows()
+        Using h As New FormHarness()
+            Dim box = h.Form.cbModbusEna
+            Dim tip = Function() CType(GetType(DynaviewModbusTCPclient.DynaviewModbusClient).GetField("toolTip1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(h.Form), ToolTip).GetToolTip(box)
+            h.ThenTick(Sub()
+                           h.Form.tcSelectTab.SelectedIndex = 1
+                           GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+                       End Sub)
+            Assert.Equal(RegisterMap.ModbusRWBit, h.StandIn.Read(RegisterMap.Status, 1)(0) And RegisterMap.ModbusRWBit)
+            Assert.Equal((True, "Uncheck to enable all recipe management local on the Dynaview"), h.OnUi(Function() (box.Checked, tip())))
+            h.SetRegisters(RegisterMap.RemoteEna, {0US})
+            Assert.Equal((False, "Check to enable all recipe management remotely"), h.OnUi(Function() (box.Checked, tip())))
+        End Using
+    End Sub
+
 End Class
