@@ -6,8 +6,8 @@ Public Class Instrument
     Private ReadOnly registers(RegisterMap.Size - 1) As UShort
     Private listener As System.Net.Sockets.TcpListener
 
-    Public Shared ReadOnly LengthUnitNames As String() = {"inches", "feet", "meters", "centimeters", "millimeters", "yards"}
-    Public Shared ReadOnly SpeedUnitNames As String() = {"inches/sec", "inches/min", "feet/min", "centimeters/sec", "meters/sec", "meters/min", "yards/min"}
+    Private Shared ReadOnly LengthUnitNames As String() = {"inches", "feet", "meters", "centimeters", "millimeters", "yards"}
+    Private Shared ReadOnly SpeedUnitNames As String() = {"inches/sec", "inches/min", "feet/min", "centimeters/sec", "meters/sec", "meters/min", "yards/min"}
 
     ''' <summary>
     ''' The port it listens on; Start with port 0 takes a free one.
@@ -62,10 +62,27 @@ Public Class Instrument
                                 Store(RegisterMap.RollStartTime, FromText(Now.ToString("yyyy-MM-dd HH:mm:ss"), RegisterMap.TimeChars))
                             Case RegisterMap.AckAlarmCommand
                                 SetFlag(RegisterMap.LimitAlarmActiveBit Or RegisterMap.WarningAlarmActiveBit, False)
+                            Case RegisterMap.LoadRecipeCommand
+                                LoadRecipe()
                         End Select
                 End Select
             Next
         End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' With ModbusRW set, the recipe buffer becomes the active recipe that the state shows;
+    ''' without it, RecipeLoadErr is set and the active recipe stays.
+    ''' </summary>
+    Private Sub LoadRecipe()
+        Dim allowed As Boolean = (registers(RegisterMap.Status) And RegisterMap.ModbusRWBit) <> 0
+        SetFlag(RegisterMap.RecipeLoadErrBit, Not allowed)
+        If Not allowed Then Return
+        Array.Copy(registers, RegisterMap.RecipeBufferName, registers, RegisterMap.RecipeName, RegisterMap.NameChars \ 2)
+        Array.Copy(registers, RegisterMap.RecipeBufferDescription, registers, RegisterMap.RecipeDescription, RegisterMap.DescriptionChars \ 2)
+        Array.Copy(registers, RegisterMap.RecipeTargetValue, registers, RegisterMap.TargetValue, 2)
+        Store(RegisterMap.ImageLengthUnits, FromText(LengthUnitNames(registers(RegisterMap.RecipeLengthUnits)), RegisterMap.UnitChars))
+        Store(RegisterMap.SpeedUnits, FromText(SpeedUnitNames(registers(RegisterMap.RecipeSpeedUnits)), RegisterMap.UnitChars))
     End Sub
 
     Private Sub Store(ByVal start As Integer, ByVal values As UShort())
