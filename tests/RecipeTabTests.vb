@@ -54,8 +54,9 @@ Public Class RecipeTabTests
     Public Sub PutRecipeThenUpdateBringsBackEveryField()
         Using h As New FormHarness()
             Dim f = h.Form
-            For seed As Integer = 0 To 1
-                Dim other As Integer = 1 - seed
+            For pass As Integer = 0 To 1
+                Dim seed As Integer = pass
+                Dim other As Integer = 1 - pass
                 Dim put = h.OnUi(Function()
                                      f.tcSelectTab.SelectedIndex = 1
                                      Fill(f, seed)

@@ -1,13 +1,22 @@
 Public Class StartAndConnectTests
 
+    ''' <summary>
+    ''' From a first start (no saved settings); the saved settings are read back from their file.
+    ''' </summary>
     <Fact>
     Public Sub AClosedPortBringsTheMessageAndTheDialogAgainThenConnectingFillsTheAddressAndSavesIt()
+        Dim settings = Global.DynaviewModbusTCPclient.My.MySettings.Default
+        For Each saved In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
+            If saved.Contains(GetType(StartAndConnectTests).Assembly.GetName.Name) Then IO.File.Delete(saved)
+        Next
+        settings.Reload()
         Using h As New FormHarness(FormHarness.FreePort())
             Assert.Equal({"No Dynaview found at that address, try again"}, h.Messages)
             Assert.Equal(2, h.DialogsAnswered)
             Assert.Equal("127.0.0.1|" & h.StandIn.Port & "|1", h.OnUi(Function() h.Form.tbRemoteIPAddr.Text & "|" & h.Form.tbRemotePort.Text & "|" & h.Form.tbRemoteID.Text))
-            Assert.Equal("127.0.0.1", Global.DynaviewModbusTCPclient.My.MySettings.Default.IPaddress)
-            Assert.Equal(h.StandIn.Port, CInt(Global.DynaviewModbusTCPclient.My.MySettings.Default.IPport))
+            settings.Reload()
+            Assert.Equal("127.0.0.1", settings.IPaddress)
+            Assert.Equal(h.StandIn.Port, CInt(settings.IPport))
         End Using
     End Sub
 

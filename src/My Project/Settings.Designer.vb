@@ -12,6 +12,14 @@ Namespace My
             End Get
         End Property
 
+        'Mono writes a setting that still holds its default as an empty value; setting each value
+        'before the save has it written as it is.
+        Private Sub WriteDefaultsToo(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each value As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
         Public Property IPaddress() As String
