@@ -192,11 +192,7 @@ Namespace DynaviewModbus
             If answer.Length < 1 + 2 * count OrElse answer(0) <> 2 * count Then
                 Throw New System.IO.IOException("Short Modbus answer")
             End If
-            Dim regs(count - 1) As UShort
-            For i As Integer = 0 To count - 1
-                regs(i) = CUShort((CInt(answer(1 + 2 * i)) << 8) Or answer(2 + 2 * i))
-            Next
-            Return regs
+            Return FromBytes(answer, 1, count)
         End Function
 
         Friend Sub WriteRegisters(ByVal start As Integer, ByVal regs As UShort())
@@ -206,10 +202,7 @@ Namespace DynaviewModbus
             request(2) = CByte(regs.Length >> 8)
             request(3) = CByte(regs.Length And &HFF)
             request(4) = CByte(2 * regs.Length)
-            For i As Integer = 0 To regs.Length - 1
-                request(5 + 2 * i) = CByte(regs(i) >> 8)
-                request(6 + 2 * i) = CByte(regs(i) And &HFF)
-            Next
+            ToBytes(regs).CopyTo(request, 5)
             If Transact(WriteMultiple, request).Length < 4 Then
                 Throw New System.IO.IOException("Short Modbus answer")
             End If
@@ -221,22 +214,18 @@ Namespace DynaviewModbus
         ''' </summary>
         Private Function Transact(ByVal functionCode As Byte, ByVal data As Byte()) As Byte()
             transaction = (transaction + 1) And &HFFFF
-            Dim frame(7 + data.Length) As Byte
-            frame(0) = CByte(transaction >> 8)
-            frame(1) = CByte(transaction And &HFF)
-            frame(4) = CByte((data.Length + 2) >> 8)
-            frame(5) = CByte((data.Length + 2) And &HFF)
-            frame(6) = UnitId
-            frame(7) = functionCode
-            Array.Copy(data, 0, frame, 8, data.Length)
-            stream.Write(frame, 0, frame.Length)
+            Dim pdu(data.Length) As Byte
+            pdu(0) = functionCode
+            data.CopyTo(pdu, 1)
+            Dim request As Byte() = Frame(transaction, UnitId, pdu)
+            stream.Write(request, 0, request.Length)
 
-            Dim header As Byte() = ReadExactly(7)
+            Dim header As Byte() = ReadExactly(stream, 7)
             Dim length As Integer = (CInt(header(4)) << 8) Or header(5)
             If length < 2 OrElse ((CInt(header(0)) << 8) Or header(1)) <> transaction Then
                 Throw New System.IO.IOException("Not a Modbus answer")
             End If
-            Dim body As Byte() = ReadExactly(length - 1)
+            Dim body As Byte() = ReadExactly(stream, length - 1)
             If body(0) = (functionCode Or &H80) Then
                 Throw New System.IO.IOException("Modbus exception " & If(body.Length > 1, body(1), 0))
             ElseIf body(0) <> functionCode Then
@@ -247,7 +236,21 @@ Namespace DynaviewModbus
             Return answer
         End Function
 
-        Private Function ReadExactly(ByVal count As Integer) As Byte()
+        ''' <summary>
+        ''' The MBAP header (transaction, protocol 0, length, unit id) in front of a PDU.
+        ''' </summary>
+        Friend Shared Function Frame(ByVal transactionId As Integer, ByVal unit As Byte, ByVal pdu As Byte()) As Byte()
+            Dim bytes(6 + pdu.Length) As Byte
+            bytes(0) = CByte(transactionId >> 8)
+            bytes(1) = CByte(transactionId And &HFF)
+            bytes(4) = CByte((pdu.Length + 1) >> 8)
+            bytes(5) = CByte((pdu.Length + 1) And &HFF)
+            bytes(6) = unit
+            pdu.CopyTo(bytes, 7)
+            Return bytes
+        End Function
+
+        Friend Shared Function ReadExactly(ByVal stream As System.IO.Stream, ByVal count As Integer) As Byte()
             Dim buffer(count - 1) As Byte
             Dim done As Integer = 0
             While done < count

@@ -21,6 +21,26 @@ Namespace DynaviewModbus
             Return New UShort() {CUShort((value >> 16) And &HFFFF), CUShort(value And &HFFFF)}
         End Function
 
+        ''' <summary>
+        ''' Two bytes a register, high byte first, as Modbus sends them.
+        ''' </summary>
+        Public Function ToBytes(ByVal regs As UShort()) As Byte()
+            Dim bytes(2 * regs.Length - 1) As Byte
+            For i As Integer = 0 To regs.Length - 1
+                bytes(2 * i) = CByte(regs(i) >> 8)
+                bytes(2 * i + 1) = CByte(regs(i) And &HFF)
+            Next
+            Return bytes
+        End Function
+
+        Public Function FromBytes(ByVal bytes As Byte(), ByVal offset As Integer, ByVal count As Integer) As UShort()
+            Dim regs(count - 1) As UShort
+            For i As Integer = 0 To count - 1
+                regs(i) = CUShort((CInt(bytes(offset + 2 * i)) << 8) Or bytes(offset + 2 * i + 1))
+            Next
+            Return regs
+        End Function
+
         Public Function ToText(ByVal regs As UShort(), ByVal index As Integer, ByVal chars As Integer) As String
             Dim bytes(chars - 1) As Byte
             For i As Integer = 0 To chars - 1

@@ -114,16 +114,10 @@ Public Class Instrument
             Dim stream As System.Net.Sockets.NetworkStream = client.GetStream
             Try
                 Do
-                    Dim header As Byte() = ReadExactly(stream, 7)
-                    Dim pdu As Byte() = ReadExactly(stream, ((CInt(header(4)) << 8) Or header(5)) - 1)
-                    Dim answer As Byte() = Reply(pdu)
-                    Dim frame(6 + answer.Length) As Byte
-                    Array.Copy(header, frame, 4)
-                    frame(4) = CByte((answer.Length + 1) >> 8)
-                    frame(5) = CByte((answer.Length + 1) And &HFF)
-                    frame(6) = header(6)
-                    answer.CopyTo(frame, 7)
-                    stream.Write(frame, 0, frame.Length)
+                    Dim header As Byte() = Dynaview.ReadExactly(stream, 7)
+                    Dim pdu As Byte() = Dynaview.ReadExactly(stream, ((CInt(header(4)) << 8) Or header(5)) - 1)
+                    Dim answer As Byte() = Dynaview.Frame((CInt(header(0)) << 8) Or header(1), header(6), Reply(pdu))
+                    stream.Write(answer, 0, answer.Length)
                 Loop
             Catch ex As Exception
                 ' The client closed the connection or sent something that is not Modbus TCP.
@@ -142,35 +136,12 @@ Public Class Instrument
             Return New Byte() {CByte(functionCode Or &H80), 2}
         End If
         If functionCode = 3 Then
-            Dim values As UShort() = Read(start, count)
-            Dim answer(1 + 2 * count) As Byte
-            answer(0) = functionCode
-            answer(1) = CByte(2 * count)
-            For i As Integer = 0 To count - 1
-                answer(2 + 2 * i) = CByte(values(i) >> 8)
-                answer(3 + 2 * i) = CByte(values(i) And &HFF)
-            Next
-            Return answer
+            Return New Byte() {functionCode, CByte(2 * count)}.Concat(ToBytes(Read(start, count))).ToArray
         End If
         If pdu.Length < 6 + 2 * count Then
             Return New Byte() {CByte(functionCode Or &H80), 3}
         End If
-        Dim written(count - 1) As UShort
-        For i As Integer = 0 To count - 1
-            written(i) = CUShort((CInt(pdu(6 + 2 * i)) << 8) Or pdu(7 + 2 * i))
-        Next
-        Write(start, written)
+        Write(start, FromBytes(pdu, 6, count))
         Return New Byte() {functionCode, pdu(1), pdu(2), pdu(3), pdu(4)}
-    End Function
-
-    Private Shared Function ReadExactly(ByVal stream As System.IO.Stream, ByVal count As Integer) As Byte()
-        Dim buffer(count - 1) As Byte
-        Dim done As Integer = 0
-        While done < count
-            Dim n As Integer = stream.Read(buffer, done, count - done)
-            If n = 0 Then Throw New System.IO.EndOfStreamException()
-            done += n
-        End While
-        Return buffer
     End Function
 End Class
