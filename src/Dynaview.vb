@@ -16,7 +16,7 @@ Namespace DynaviewModbus
         Private stream As System.Net.Sockets.NetworkStream
         Private transaction As Integer
 
-        Public Sub New(ByVal addr As String, ByVal port As Short)
+        Public Sub New(ByVal addr As String, ByVal port As Integer)
             address = addr
             portNumber = port
         End Sub

@@ -20,7 +20,7 @@ Public Class DynaviewModbusClient
 
     Private Sub Test_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim addr As String = My.Settings.IPaddress
-        Dim port As Short = My.Settings.IPport
+        Dim port As Integer = My.Settings.IPport
 
 
 
@@ -34,9 +34,7 @@ Public Class DynaviewModbusClient
             Try
                 If ga.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     addr = ga.tbAddress.Text
-                    ' Convert.ToInt16 throws above 32767; the Catch then closes the form and ends
-                    ' the process.
-                    port = Convert.ToInt16(ga.nudPort.Value)
+                    port = Convert.ToInt32(ga.nudPort.Value)
                 Else
                     ' End stops the process at once, so ga is disposed first.
                     Me.Close()
@@ -319,7 +317,7 @@ Public Class DynaviewModbusClient
         toolTip1.SetToolTip(Me.cbWarnAlarmEna, "High and low warning alarms are enabled if checked")
         toolTip1.SetToolTip(Me.cbLenUnits, "Select the length units from the drop-down list")
         toolTip1.SetToolTip(Me.cbSpeedUnits, "Select the speed units from the drop-down list")
-        toolTip1.SetToolTip(Me.nudMinPrescaleVal, "Average selection, see Help")
+        toolTip1.SetToolTip(Me.lblMinPrescaleVal, "Average selection, see Help")
         toolTip1.SetToolTip(Me.cbFixedAvg, "If checked average over a multiple of prescale. If not checked average over at least prescale. See Help")
         toolTip1.SetToolTip(Me.nudMinPrescaleVal, "Number of images to average")
         toolTip1.SetToolTip(Me.nudAvgNum, "Sets the size of the boxcar smooth")

@@ -27,7 +27,7 @@ Friend NotInheritable Class FormHarness
     End Sub
 
     ''' <summary>
-    ''' A port below 32768 (the form keeps the port as a Short) that nothing listens on now.
+    ''' A port that nothing listens on now.
     ''' </summary>
     Public Shared Function FreePort() As Integer
         Dim random As New Random

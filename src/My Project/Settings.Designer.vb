@@ -33,11 +33,11 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("502")> _
-        Public Property IPport() As Short
+        Public Property IPport() As Integer
             Get
-                Return CType(Me("IPport"), Short)
+                Return CType(Me("IPport"), Integer)
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As Integer)
                 Me("IPport") = value
             End Set
         End Property
