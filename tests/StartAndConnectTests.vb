@@ -16,13 +16,13 @@ Public Class StartAndConnectTests
             Assert.Equal("127.0.0.1|" & h.StandIn.Port & "|1", h.OnUi(Function() h.Form.tbRemoteIPAddr.Text & "|" & h.Form.tbRemotePort.Text & "|" & h.Form.tbRemoteID.Text))
             settings.Reload()
             Assert.Equal("127.0.0.1", settings.IPaddress)
-            Assert.Equal(h.StandIn.Port, CInt(settings.IPport))
+            Assert.Equal(h.StandIn.Port, settings.IPport)
         End Using
     End Sub
 
     <Fact>
     Public Sub ConnectIsFalseWhenNothingListens()
-        Assert.False(New Dynaview("127.0.0.1", CShort(FormHarness.FreePort())).connect)
+        Assert.False(New Dynaview("127.0.0.1", FormHarness.FreePort()).connect)
     End Sub
 
     ''' <summary>
@@ -46,7 +46,7 @@ Public Class StartAndConnectTests
                     client.GetStream.Write(bytes, 0, bytes.Length)
                 End Using
             End Sub)
-        Assert.False(New Dynaview("127.0.0.1", CShort(port)).connect)
+        Assert.False(New Dynaview("127.0.0.1", port).connect)
         answering.Wait()
         peer.Stop()
     End Sub
@@ -55,7 +55,7 @@ Public Class StartAndConnectTests
     Public Sub AnExceptionAnswerRaises()
         Dim standIn As New Instrument
         standIn.Start(FormHarness.FreePort())
-        Dim link As New Dynaview("127.0.0.1", CShort(standIn.Port))
+        Dim link As New Dynaview("127.0.0.1", standIn.Port)
         Assert.True(link.connect)
         Dim raised = Assert.Throws(Of System.IO.IOException)(Function() link.ReadRegisters(RegisterMap.Size, 1))
         Assert.Equal("Modbus exception 2", raised.Message)
