@@ -1,7 +1,7 @@
 Public Class DynaviewModbusClient
     ''' <summary>
-    ''' Nothing until Test_Shown connects; Timer1 is only started after that, and every handler uses
-    ''' this instance.
+    ''' Nothing until DynaviewModbusClient_Shown connects; Timer1 is only started after that, and
+    ''' every handler uses this instance.
     ''' </summary>
     Dim dvm As DynaviewModbus.Dynaview
     Dim echobit As Boolean = False
@@ -18,7 +18,7 @@ Public Class DynaviewModbusClient
         tbSpdIdx.Text = cbSpeedUnits.SelectedIndex.ToString
     End Sub
 
-    Private Sub Test_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub DynaviewModbusClient_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim addr As String = My.Settings.IPaddress
         Dim port As Integer = My.Settings.IPport
 
@@ -27,7 +27,7 @@ Public Class DynaviewModbusClient
         Dim ga As New getAddress
         ' The loop only ends through a successful connect or through End after Cancel or an
         ' exception.
-        While 1
+        While True
 
             ga.tbAddress.Text = addr
             ga.nudPort.Value = port
@@ -286,7 +286,7 @@ Public Class DynaviewModbusClient
         dvm.LoadRecipe()
     End Sub
 
-    Private Sub Test_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DynaviewModbusClient_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         toolTip1.AutoPopDelay = 5000
         toolTip1.InitialDelay = 1000
