@@ -6,8 +6,8 @@ Namespace DynaviewModbus
     ''' </summary>
     Public Class Dynaview
         Private Const UnitId As Byte = 1
-        Private Const ReadHolding As Byte = 3
-        Private Const WriteMultiple As Byte = 16
+        Friend Const ReadHolding As Byte = 3
+        Friend Const WriteMultiple As Byte = 16
         Private Const TimeoutMs As Integer = 3000
 
         Private ReadOnly address As String

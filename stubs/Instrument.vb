@@ -127,7 +127,7 @@ Public Class Instrument
 
     Private Function Reply(ByVal pdu As Byte()) As Byte()
         Dim functionCode As Byte = pdu(0)
-        If (functionCode <> 3 AndAlso functionCode <> 16) OrElse pdu.Length < 5 Then
+        If (functionCode <> Dynaview.ReadHolding AndAlso functionCode <> Dynaview.WriteMultiple) OrElse pdu.Length < 5 Then
             Return New Byte() {CByte(functionCode Or &H80), 1}
         End If
         Dim start As Integer = (CInt(pdu(1)) << 8) Or pdu(2)
@@ -135,7 +135,7 @@ Public Class Instrument
         If count < 1 OrElse count > 125 OrElse start + count > RegisterMap.Size Then
             Return New Byte() {CByte(functionCode Or &H80), 2}
         End If
-        If functionCode = 3 Then
+        If functionCode = Dynaview.ReadHolding Then
             Return New Byte() {functionCode, CByte(2 * count)}.Concat(ToBytes(Read(start, count))).ToArray
         End If
         If pdu.Length < 6 + 2 * count Then
