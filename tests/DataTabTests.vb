@@ -95,7 +95,7 @@ Public Class DataTabTests
     Public Sub ModbusRWBoxSetsTheInstrumentsFlagWhichWinsAndTheTooltipFollows()
         Using h As New FormHarness()
             Dim box = h.Form.cbModbusEna
-            Dim tip = Function() CType(GetType(DynaviewModbusTCPclient.DynaviewModbusClient).GetField("toolTip1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(h.Form), ToolTip).GetToolTip(box)
+            Dim tip = Function() CType(GetType(DynaviewModbusClient).GetField("toolTip1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(h.Form), ToolTip).GetToolTip(box)
             h.ThenTick(Sub()
                            h.Form.tcSelectTab.SelectedIndex = 1
                            GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})

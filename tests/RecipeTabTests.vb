@@ -3,7 +3,7 @@ Public Class RecipeTabTests
     ''' <summary>
     ''' The recipe's own controls on the Recipe tab: its flags, texts, unit boxes and numbers.
     ''' </summary>
-    Private Shared Function RecipeControls(ByVal f As DynaviewModbusTCPclient.DynaviewModbusClient) As List(Of Control)
+    Private Shared Function RecipeControls(ByVal f As DynaviewModbusClient) As List(Of Control)
         Dim found As New List(Of Control)
         Dim walk As Action(Of Control) = Sub(parent)
                                              For Each c As Control In parent.Controls
@@ -20,7 +20,7 @@ Public Class RecipeTabTests
         Return found
     End Function
 
-    Private Shared Function Shown(ByVal f As DynaviewModbusTCPclient.DynaviewModbusClient) As String
+    Private Shared Function Shown(ByVal f As DynaviewModbusClient) As String
         Return String.Join("|", RecipeControls(f).Select(Function(c) If(TypeOf c Is NumericUpDown, CType(c, NumericUpDown).Value.ToString,
                                                                      If(TypeOf c Is ComboBox, CType(c, ComboBox).SelectedIndex.ToString,
                                                                      If(TypeOf c Is CheckBox, CType(c, CheckBox).Checked.ToString, c.Text)))))
@@ -30,7 +30,7 @@ Public Class RecipeTabTests
     ''' Gives every recipe control its own value: numbers with their decimal place, the last unit
     ''' of each list, texts of the longest length the boxes allow, flags alternating.
     ''' </summary>
-    Private Shared Sub Fill(ByVal f As DynaviewModbusTCPclient.DynaviewModbusClient, ByVal seed As Integer)
+    Private Shared Sub Fill(ByVal f As DynaviewModbusClient, ByVal seed As Integer)
         Dim i As Integer = seed
         For Each c In RecipeControls(f)
             i += 1
