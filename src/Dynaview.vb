@@ -188,7 +188,7 @@ Namespace DynaviewModbus
         End Sub
 
         Friend Function ReadRegisters(ByVal start As Integer, ByVal count As Integer) As UShort()
-            Dim answer As Byte() = Transact(ReadHolding, New Byte() {CByte(start >> 8), CByte(start And &HFF), CByte(count >> 8), CByte(count And &HFF)})
+            Dim answer As Byte() = Transact(ReadHolding, ToBytes(New UShort() {CUShort(start), CUShort(count)}))
             If answer.Length < 1 + 2 * count OrElse answer(0) <> 2 * count Then
                 Throw New System.IO.IOException("Short Modbus answer")
             End If
@@ -197,10 +197,7 @@ Namespace DynaviewModbus
 
         Friend Sub WriteRegisters(ByVal start As Integer, ByVal regs As UShort())
             Dim request(4 + 2 * regs.Length) As Byte
-            request(0) = CByte(start >> 8)
-            request(1) = CByte(start And &HFF)
-            request(2) = CByte(regs.Length >> 8)
-            request(3) = CByte(regs.Length And &HFF)
+            ToBytes(New UShort() {CUShort(start), CUShort(regs.Length)}).CopyTo(request, 0)
             request(4) = CByte(2 * regs.Length)
             ToBytes(regs).CopyTo(request, 5)
             If Transact(WriteMultiple, request).Length < 4 Then
@@ -220,9 +217,9 @@ Namespace DynaviewModbus
             Dim request As Byte() = Frame(transaction, UnitId, pdu)
             stream.Write(request, 0, request.Length)
 
-            Dim header As Byte() = ReadExactly(stream, 7)
-            Dim length As Integer = (CInt(header(4)) << 8) Or header(5)
-            If length < 2 OrElse ((CInt(header(0)) << 8) Or header(1)) <> transaction Then
+            Dim header As UShort() = FromBytes(ReadExactly(stream, 7), 0, 3)
+            Dim length As Integer = header(2)
+            If length < 2 OrElse header(0) <> transaction Then
                 Throw New System.IO.IOException("Not a Modbus answer")
             End If
             Dim body As Byte() = ReadExactly(stream, length - 1)
@@ -241,10 +238,7 @@ Namespace DynaviewModbus
         ''' </summary>
         Friend Shared Function Frame(ByVal transactionId As Integer, ByVal unit As Byte, ByVal pdu As Byte()) As Byte()
             Dim bytes(6 + pdu.Length) As Byte
-            bytes(0) = CByte(transactionId >> 8)
-            bytes(1) = CByte(transactionId And &HFF)
-            bytes(4) = CByte((pdu.Length + 1) >> 8)
-            bytes(5) = CByte((pdu.Length + 1) And &HFF)
+            ToBytes(New UShort() {CUShort(transactionId), 0US, CUShort(pdu.Length + 1)}).CopyTo(bytes, 0)
             bytes(6) = unit
             pdu.CopyTo(bytes, 7)
             Return bytes

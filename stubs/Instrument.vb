@@ -115,8 +115,9 @@ Public Class Instrument
             Try
                 Do
                     Dim header As Byte() = Dynaview.ReadExactly(stream, 7)
-                    Dim pdu As Byte() = Dynaview.ReadExactly(stream, ((CInt(header(4)) << 8) Or header(5)) - 1)
-                    Dim answer As Byte() = Dynaview.Frame((CInt(header(0)) << 8) Or header(1), header(6), Reply(pdu))
+                    Dim fields As UShort() = FromBytes(header, 0, 3)
+                    Dim pdu As Byte() = Dynaview.ReadExactly(stream, fields(2) - 1)
+                    Dim answer As Byte() = Dynaview.Frame(fields(0), header(6), Reply(pdu))
                     stream.Write(answer, 0, answer.Length)
                 Loop
             Catch ex As Exception
@@ -130,8 +131,8 @@ Public Class Instrument
         If (functionCode <> Dynaview.ReadHolding AndAlso functionCode <> Dynaview.WriteMultiple) OrElse pdu.Length < 5 Then
             Return New Byte() {CByte(functionCode Or &H80), 1}
         End If
-        Dim start As Integer = (CInt(pdu(1)) << 8) Or pdu(2)
-        Dim count As Integer = (CInt(pdu(3)) << 8) Or pdu(4)
+        Dim start As Integer = FromBytes(pdu, 1, 1)(0)
+        Dim count As Integer = FromBytes(pdu, 3, 1)(0)
         If count < 1 OrElse count > 125 OrElse start + count > RegisterMap.Size Then
             Return New Byte() {CByte(functionCode Or &H80), 2}
         End If
